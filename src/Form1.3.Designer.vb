@@ -15,4 +15,7 @@ Partial Class Form1
     Friend WithEvents TextBox_拡張音源 As System.Windows.Forms.TextBox
     Friend WithEvents Label22 As System.Windows.Forms.Label
     Friend WithEvents 一括作成ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NCF作成ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents コマンドパッチ表示ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CRC確認ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class

@@ -346,10 +346,10 @@ Partial Public Class Form1
             e.Handled = True
         End If
     End Sub
-    Private Sub コマンドパッチ表示ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub コマンドパッチ表示ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles コマンドパッチ表示ToolStripMenuItem.Click
         コマンドパッチ.Show()
     End Sub
-    Private Sub NCF作成ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub NCF作成ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NCF作成ToolStripMenuItem.Click
         NCF作成.Show()
     End Sub
 #Region "対応タイトル"
@@ -357,7 +357,7 @@ Partial Public Class Form1
         対応タイトル.Show()
     End Sub
 #End Region
-    Private Sub CRC確認ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CRC確認ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CRC確認ToolStripMenuItem.Click
         Form5.Show()
     End Sub
 #Region "保存設定"

@@ -38,6 +38,9 @@ Partial Class Form1
         Me.メドレーToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.がんばれゴエモンToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.一括作成ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NCF作成ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.コマンドパッチ表示ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CRC確認ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Label11 = New System.Windows.Forms.Label()
         Me.TextBox_アーティスト = New System.Windows.Forms.TextBox()
         Me.TextBox_コピーライト = New System.Windows.Forms.TextBox()
@@ -345,7 +348,7 @@ Partial Class Form1
         '
         'メドレーToolStripMenuItem
         '
-        Me.メドレーToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.がんばれゴエモンToolStripMenuItem})
+        Me.メドレーToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.がんばれゴエモンToolStripMenuItem, Me.NCF作成ToolStripMenuItem, Me.コマンドパッチ表示ToolStripMenuItem, Me.CRC確認ToolStripMenuItem})
         Me.メドレーToolStripMenuItem.Name = "メドレーToolStripMenuItem"
         Me.メドレーToolStripMenuItem.Size = New System.Drawing.Size(63, 20)
         Me.メドレーToolStripMenuItem.Text = "オプション"
@@ -356,6 +359,24 @@ Partial Class Form1
         Me.がんばれゴエモンToolStripMenuItem.Name = "がんばれゴエモンToolStripMenuItem"
         Me.がんばれゴエモンToolStripMenuItem.Size = New System.Drawing.Size(204, 22)
         Me.がんばれゴエモンToolStripMenuItem.Text = "がんばれゴエモン 「町BGM」"
+        '
+        'NCF作成ToolStripMenuItem
+        '
+        Me.NCF作成ToolStripMenuItem.Name = "NCF作成ToolStripMenuItem"
+        Me.NCF作成ToolStripMenuItem.Size = New System.Drawing.Size(204, 22)
+        Me.NCF作成ToolStripMenuItem.Text = "NCF作成"
+        '
+        'コマンドパッチ表示ToolStripMenuItem
+        '
+        Me.コマンドパッチ表示ToolStripMenuItem.Name = "コマンドパッチ表示ToolStripMenuItem"
+        Me.コマンドパッチ表示ToolStripMenuItem.Size = New System.Drawing.Size(204, 22)
+        Me.コマンドパッチ表示ToolStripMenuItem.Text = "コマンドパッチ表示"
+        '
+        'CRC確認ToolStripMenuItem
+        '
+        Me.CRC確認ToolStripMenuItem.Name = "CRC確認ToolStripMenuItem"
+        Me.CRC確認ToolStripMenuItem.Size = New System.Drawing.Size(204, 22)
+        Me.CRC確認ToolStripMenuItem.Text = "CRC確認"
         '
         '一括作成ToolStripMenuItem
         '

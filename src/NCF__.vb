@@ -50,6 +50,7 @@ Public Class NCF作成
         bf_f.Close()
         ' The path is shown only after the read has finished.
         TextBox1.Text = FullFileName
+        Button_変換.Enabled = True
     End Sub
 
     Private Sub Button_変換_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_変換.Click

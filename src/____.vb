@@ -31,6 +31,8 @@ Public Class 一括作成
     Dim ROMFILE_一括() As Byte
     Dim PRG_ROM_一括() As Byte
     Dim CHR_ROM_一括() As Byte
+    Dim COM_一括() As String
+    Dim PACH_一括() As String
 
     ''' <summary>
     ''' Allocated once for the form and rewritten for each file. Bytes 49–76 and 120–122 are never
