@@ -228,7 +228,8 @@ Partial Public Class Form1
     Sub 文字検索フォーカス移動(ByVal 検索文字 As String)
         ' Find selects the first match in the whole text, which may be an earlier line holding the
         ' same value.
-        Dim start As Integer = RichTextBox_NSF_E.Find(検索文字)
+        ' An empty line has nothing to select, and Mono's Find throws on an empty string.
+        Dim start As Integer = If(検索文字 = "", -1, RichTextBox_NSF_E.Find(検索文字))
         If start > -1 Then
             RichTextBox_NSF_E.Select(start, 検索文字.Length)
             RichTextBox_NSF_E.Focus()
