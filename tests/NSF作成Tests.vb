@@ -144,4 +144,83 @@ Public Class NSF作成Tests
         Next
     End Sub
 
+    <Fact>
+    Public Sub 保存設定は今の設定を示しOKで保存しキャンセルで捨てる()
+        設定.コピーライト_M = 2
+        設定.ファイル語尾_曲数2_M = False
+        Dim 表示 As New List(Of Object)
+        応答して実行(Sub() f.保存設定ToolStripMenuItem.PerformClick(),
+                Sub(画面)
+                    Dim s As 保存設定 = CType(画面, 保存設定)
+                    表示.AddRange({s.RadioButton_フォルダ指定.Checked, s.TextBox_フォルダ名.Text, s.RadioButton_file.Checked, s.RadioButton_CR2.Checked, s.ComboBox_ファイル語尾_曲数.SelectedIndex})
+                    s.RadioButton_ファルダ作成時.Checked = True
+                    s.RadioButton_song.Checked = True
+                    s.CheckBox_ファイル語尾_PCM.Checked = True
+                    s.RadioButton_CR3.Checked = True
+                    s.Button_OK.PerformClick()
+                End Sub)
+        Assert.Equal({True, 出力, True, True, 1}, 表示)
+        Assert.Equal({True, False, True, 3}, {設定.保存フォルダ選択_M, 設定.保存ファイル名_M, 設定.ファイル語尾_PCM_M, 設定.コピーライト_M})
+
+        応答して実行(Sub() f.保存設定ToolStripMenuItem.PerformClick(),
+                Sub(画面)
+                    Dim s As 保存設定 = CType(画面, 保存設定)
+                    s.RadioButton_CR0.Checked = True
+                    s.CheckBox_ファイル語尾_PCM.Checked = False
+                    s.Button_キャンセル.PerformClick()
+                End Sub)
+        Assert.Equal({True, 3}, {設定.ファイル語尾_PCM_M, 設定.コピーライト_M})
+    End Sub
+
+    <Fact>
+    Public Sub 名前と語尾は保存設定に従う()
+        設定.保存ファイル名_M = False
+        設定.ファイル語尾_拡張音源_M = True
+        設定.ファイル語尾_PCM_M = True
+        設定.ファイル語尾_曲数1_M = True
+        ドロップ(f, サンプル("sample1.nes"))
+        f.Button_NSF作成.PerformClick()
+
+        設定.保存ファイル名_M = True
+        設定.ファイル語尾_BGM_M = True
+        設定.ファイル語尾_曲数2_M = False
+        f.RadioButton_BGM.Checked = True
+        f.Button_NSF作成.PerformClick()
+        f.RadioButton_ALL.Checked = True
+        f.Button_NSF作成.PerformClick()
+
+        Assert.Equal({"sample1 [VRC6][PCM B][B2 S1].nsf", "sample1 [VRC6][PCM B][BGM][B2].nsf", "サンプル音楽1 [VRC6][PCM B][曲数3].nsf"},
+                     Directory.GetFiles(出力).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(n) n, StringComparer.Ordinal))
+        ' BGM writes the BGM count as the number of songs.
+        Assert.Equal(2, File.ReadAllBytes(Path.Combine(出力, "sample1 [VRC6][PCM B][BGM][B2].nsf"))(6))
+    End Sub
+
+    <Fact>
+    Public Sub コピーライトは保存設定の形式で書かれる()
+        For Each 例 In {("sample1.nes", "1987/04/01", "サンプル工房"), ("sample2.nes", "1988/12/24", "サンプル工房"), ("sample3.fds", "1988/03/04", "サンプル工房"),
+                        ("sample4.fds", "1990/07/07", "サンプル改造"), ("disksys.rom", "1986/02/21", "任天堂")}
+            Dim 年 As String = 例.Item2.Substring(0, 4)
+            Dim 期待 As String() = {例.Item2, 年, "(C) " & 例.Item2, "(C) " & 年}
+            For モード As Integer = 0 To 3
+                設定.コピーライト_M = モード
+                ドロップ(f, サンプル(例.Item1))
+                Assert.Equal(期待(モード) & " " & 例.Item3, f.TextBox_コピーライト.Text)
+            Next
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub 保存先は指定フォルダか作成時に選ぶ()
+        設定.保存フォルダ名_M = Path.Combine(出力, "ない")
+        ドロップ(f, サンプル("sample3.fds"))
+        Assert.Equal({"保存フォルダエラー"}, 応答して実行(Sub() f.Button_NSF作成.PerformClick()))
+
+        Dim 選択先 As String = 作業フォルダ()
+        設定.保存フォルダ選択_M = True
+        Assert.Equal({"保存するファイル名を入力して下さい。"}, 応答して実行(Sub() f.Button_NSF作成.PerformClick(), 保存(選択先)))
+        Assert.Equal({"sample3.nsf"}, Directory.GetFiles(選択先).Select(Function(p) Path.GetFileName(p)))
+        Assert.Empty(Directory.GetFiles(出力))
+        Directory.Delete(選択先, True)
+    End Sub
+
 End Class

@@ -71,22 +71,35 @@ Friend Module 画面操作
 
     ''' <summary>
     ''' Runs 操作 and answers the modal windows it opens, in order, with 応答; any further one is
-    ''' closed. Returns the captions of the modal windows seen.
+    ''' closed. Returns the captions of the modal windows seen. An answer that fails closes its
+    ''' window, and its failure is raised once 操作 has returned.
     ''' </summary>
     Friend Function 応答して実行(操作 As Action, ParamArray 応答() As Action(Of Form)) As List(Of String)
         Dim 見出し As New List(Of String)
         Dim 済み As New HashSet(Of Form)
+        Dim 失敗 As Exception = Nothing
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                     If f.Modal AndAlso f.Visible AndAlso 済み.Add(f) Then
                         見出し.Add(f.Text)
-                        If 見出し.Count <= 応答.Length Then
-                            応答(見出し.Count - 1)(f)
-                        Else
+                        If 見出し.Count > 応答.Length Then
                             f.Close()
+                            Continue For
                         End If
+                        ' Answered from the window's own loop, so that a window the answer opens is
+                        ' answered in turn by the next tick.
+                        Dim 答え As Action(Of Form) = 応答(見出し.Count - 1)
+                        f.BeginInvoke(New MethodInvoker(
+                            Sub()
+                                Try
+                                    答え(f)
+                                Catch ex As Exception
+                                    失敗 = If(失敗, ex)
+                                    f.Close()
+                                End Try
+                            End Sub))
                     End If
                 Next
             End Sub
@@ -97,6 +110,7 @@ Friend Module 画面操作
             t.Stop()
             t.Dispose()
         End Try
+        If 失敗 IsNot Nothing Then Throw 失敗
         Return 見出し
     End Function
 
