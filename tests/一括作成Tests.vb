@@ -43,7 +43,7 @@ Public Class 一括作成Tests
         File.WriteAllBytes(Path.Combine(元, "c", "不明.nes"), rom)
         Dim 先 As String = フォルダ("先")
 
-        Dim ログ, 不一致, 重複 As String()
+        Dim ログ As String() = Nothing, 不一致 As String() = Nothing, 重複 As String() = Nothing
         Dim 写し As New List(Of String)
         応答して実行(Sub() f.一括作成ToolStripMenuItem.PerformClick(),
                 Sub(画面)
