@@ -4,20 +4,7 @@ Imports ファミコン音楽V2
 ''' The NSF作成 tab: an image dropped on the main window is looked up and NSF作成 writes the NSF.
 ''' </summary>
 Public Class NSF作成Tests
-    Implements IDisposable
-
-    Private ReadOnly 出力 As String = 作業フォルダ()
-    Private ReadOnly f As Form1
-
-    Public Sub New()
-        設定初期化(出力)
-        f = 起動()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        全部閉じる()
-        Directory.Delete(出力, True)
-    End Sub
+    Inherits 主画面テスト
 
     ''' <summary>Drops the image, clicks NSF作成 and reads the NSF it saved under the image's name.</summary>
     Private Function 作成(画像 As String) As Byte()

@@ -5,20 +5,7 @@ Imports ファミコン音楽V2
 ''' コマンドパッチ and CRC確認 (Form5).
 ''' </summary>
 Public Class 小窓Tests
-    Implements IDisposable
-
-    Private ReadOnly 出力 As String = 作業フォルダ()
-    Private ReadOnly f As Form1
-
-    Public Sub New()
-        設定初期化(出力)
-        f = 起動()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        全部閉じる()
-        Directory.Delete(出力, True)
-    End Sub
+    Inherits 主画面テスト
 
     Private Shared Function 開いた(Of T As Form)() As T
         Application.DoEvents()

@@ -5,24 +5,15 @@ Imports ファミコン音楽V2
 ''' order saved into a copy.
 ''' </summary>
 Public Class 曲順編集Tests
-    Implements IDisposable
+    Inherits 主画面テスト
 
-    Private ReadOnly 出力 As String = 作業フォルダ()
-    Private ReadOnly f As Form1
     Private ReadOnly 元NSF As String
 
     Public Sub New()
-        設定初期化(出力)
-        f = 起動()
         ドロップ(f, サンプル("disksys.rom"))
         f.Button_NSF作成.PerformClick()
         元NSF = Path.Combine(出力, "disksys.nsf")
         ドロップ(f, 元NSF)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        全部閉じる()
-        Directory.Delete(出力, True)
     End Sub
 
     Private Function 編集(曲順 As String, ParamArray 応答() As Action(Of Form)) As List(Of String)

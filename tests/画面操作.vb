@@ -136,3 +136,24 @@ Friend Module 画面操作
     End Function
 
 End Module
+
+''' <summary>
+''' Tests that start from the shown main window, with NSF作成 saving into 出力.
+''' </summary>
+Public MustInherit Class 主画面テスト
+    Implements IDisposable
+
+    Protected ReadOnly 出力 As String = 作業フォルダ()
+    Protected ReadOnly f As ファミコン音楽V2.Form1
+
+    Protected Sub New()
+        設定初期化(出力)
+        f = 起動()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        全部閉じる()
+        Directory.Delete(出力, True)
+    End Sub
+
+End Class
