@@ -32,7 +32,7 @@ Partial Class 曲順編集方法
         Me.TextBox_説明.Size = New System.Drawing.Size(424, 296)
         Me.TextBox_説明.TabIndex = 0
         Me.TextBox_説明.TabStop = False
-        Me.TextBox_説明.Text = "1. 「ファミコン音楽V2」で作成したNSFファイルをウィンドウにドラッグアンドドロップします。" & vbCrLf & _
+        Me.TextBox_説明.Text = "1. このツールで作成したNSFファイルをウィンドウにドラッグアンドドロップします。" & vbCrLf & _
             "   それ以外のNSFファイルは曲順変更できません。" & vbCrLf & _
             "2. 「現在曲順」に今のトラックとS-No、「使用可能[S-No]」に使えるS-Noの範囲が表示されます。" & vbCrLf & _
             "3. [→]で現在曲順を曲順編集ボックスにコピーします。" & vbCrLf & _
