@@ -217,9 +217,9 @@ Partial Public Class Form1
             Dim sFileName As String = SaveFileDialog1.FileName
 
             ' FileMode.Create overwrites an existing file of the same name.
-            Dim fOut As New System.IO.FileStream(sFileName, System.IO.FileMode.Create, System.IO.FileAccess.Write)
-            fOut.Write(NSF_EDIT_FILE, 0, NSF_EDIT_FILE.Length) ' バイト配列のNSFデータを書き込む
-            fOut.Close() ' FileStreamオブジェクトを閉じる「必ず最後に実行」
+            Using fOut As New System.IO.FileStream(sFileName, System.IO.FileMode.Create, System.IO.FileAccess.Write)
+                fOut.Write(NSF_EDIT_FILE, 0, NSF_EDIT_FILE.Length) ' バイト配列のNSFデータを書き込む
+            End Using ' 書き込みに失敗してもFileStreamオブジェクトを閉じる
 
             MsgBox("出力先：" & SaveFileDialog1.FileName & vbCrLf _
             & vbCrLf & "曲順を編集しました。", MsgBoxStyle.Information, "完了")
@@ -341,9 +341,9 @@ Partial Public Class Form1
     End Sub
 #End Region
     Private Sub TextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles RichTextBox_NSF_E.KeyPress
-        '0～9、バックスペース以外の時は、イベントをキャンセルする
+        '0～9、バックスペース、Enter以外の時は、イベントをキャンセルする
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) And
-           e.KeyChar <> vbBack Then
+           e.KeyChar <> vbBack And e.KeyChar <> vbCr Then
             e.Handled = True
         End If
     End Sub

@@ -72,6 +72,15 @@ Public Class 曲順編集Tests
     End Sub
 
     <Fact>
+    Public Sub 編集ボックスはEnterで次の行に進み文字は拒む()
+        For Each 例 In {(ChrW(13), False), ("x"c, True)}
+            Dim e As New KeyPressEventArgs(例.Item1)
+            イベント(f.RichTextBox_NSF_E, "OnKeyPress", e)
+            Assert.Equal(例.Item2, e.Handled)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub 右クリックメニューとカーソル表示()
         Dim 欄 As RichTextBox = f.RichTextBox_NSF_E
         欄.Text = "1" & vbLf & "2" & vbLf & "3"
