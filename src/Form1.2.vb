@@ -19,8 +19,8 @@ Partial Public Class Form1
 
         ' Only exact ".NES" or ".nes" lands here. An iNES file whose bytes 6 and 7 are &H40 and
         ' &H10, or an extension like ".Nes", drops to the final Else and is checked by whole-file
-        ' CRC as a BIOS image.
-        If (Path.GetExtension(FullFileName) = ".NES" OrElse Path.GetExtension(FullFileName) = ".nes") AndAlso (ROM_FILE(6) <> &H40 OrElse ROM_FILE(7) <> &H10) Then
+        ' CRC as a BIOS image. A file shorter than 8 bytes stays here and is refused below.
+        If (Path.GetExtension(FullFileName) = ".NES" OrElse Path.GetExtension(FullFileName) = ".nes") AndAlso (ROM_FILE.Length < 8 OrElse ROM_FILE(6) <> &H40 OrElse ROM_FILE(7) <> &H10) Then
             TabControl1.SelectedIndex = 0
 
             NSF_Creat_Name = FullFileName
@@ -204,7 +204,8 @@ Partial Public Class Form1
         ElseIf Path.GetExtension(FullFileName) = ".NSF" OrElse Path.GetExtension(FullFileName) = ".nsf" Then
             TabControl1.SelectedIndex = 1
 
-            If ROM_FILE(0) <> &H4E OrElse
+            If ROM_FILE.Length < 128 OrElse
+                ROM_FILE(0) <> &H4E OrElse
                 ROM_FILE(1) <> &H45 OrElse
                 ROM_FILE(2) <> &H53 OrElse
                 ROM_FILE(3) <> &H4D OrElse
