@@ -193,17 +193,17 @@ Public Class 保存設定
         If e.Index >= 0 Then
             e.DrawBackground()
 
-            Dim sf As New StringFormat
-            sf.Alignment = StringAlignment.Near
-            sf.LineAlignment = StringAlignment.Center
-            Dim brush As Brush = New SolidBrush(e.ForeColor)
-            e.Graphics.DrawString( _
-            ComboBox_ファイル語尾_曲数.Items(e.Index).ToString, _
-            e.Font, _
-            brush, _
-            New RectangleF(e.Bounds.X, e.Bounds.Y, _
-                           e.Bounds.Width, e.Bounds.Height), _
-            StringFormat.GenericDefault)
+            Using sf As New StringFormat, brush As Brush = New SolidBrush(e.ForeColor)
+                sf.Alignment = StringAlignment.Near
+                sf.LineAlignment = StringAlignment.Center
+                e.Graphics.DrawString( _
+                ComboBox_ファイル語尾_曲数.Items(e.Index).ToString, _
+                e.Font, _
+                brush, _
+                New RectangleF(e.Bounds.X, e.Bounds.Y, _
+                               e.Bounds.Width, e.Bounds.Height), _
+                sf)
+            End Using
             e.DrawFocusRectangle()
         End If
     End Sub

@@ -518,9 +518,9 @@ Public Class 一括作成
                     If ComboBox_ファイル語尾_曲数.SelectedIndex = 0 Then
                         BUF = "[曲数" & 総曲数_一括 & "]"
                     Else
-                        ' With the BGM tag box checked, only the BGM count is shown, or "[B0 Sn]"
-                        ' when the title has no BGM.
-                        If CheckBox_ファイル語尾_BGM.Checked Then
+                        ' In BGM mode with the BGM tag box checked, only the BGM count is shown,
+                        ' or "[B0 Sn]" when the title has no BGM.
+                        If (RadioButton_BGM.Checked AndAlso CheckBox_ファイル語尾_BGM.Checked) Then
                             If DB_BGM曲数_INT_一括 = 0 Then
                                 BUF = "[B0 S" & DB_SE曲数_INT_一括 & "]"
                             Else
@@ -538,8 +538,9 @@ Public Class 一括作成
                 End If
 
                 ' Duplicates are detected by name only: the new name, without extension, is
-                ' compared with each file already in the destination. The destination was empty at
-                ' the start, so a hit means an earlier file in this run produced the same name.
+                ' compared, ignoring case as Windows does, with each file already in the
+                ' destination. The destination was empty at the start, so a hit means an earlier
+                ' file in this run produced the same name.
                 ' The later file is then listed instead of written.
                 Dim 重複ファイル_COUNT As Integer = 0
                 重複ファイル_COUNT = System.IO.Directory.GetFiles(FOL_DIR先, "*", System.IO.SearchOption.TopDirectoryOnly).Length
@@ -549,7 +550,7 @@ Public Class 一括作成
                     For FILE_COUNT1 As Integer = 0 To 重複ファイル_COUNT - 1
                         Dim F_NAME1 As String = System.IO.Path.GetFileNameWithoutExtension(ALL_DIR_FNAME1(FILE_COUNT1))
                         F_NAME2 = CRET_F_NAME
-                        If F_NAME1 = F_NAME2 Then
+                        If String.Equals(F_NAME1, F_NAME2, StringComparison.OrdinalIgnoreCase) Then
                             重複ファイル_一括 = True
                         End If
                     Next
@@ -2053,11 +2054,11 @@ Public Class 一括作成
         ' Index is −1 when there is no item to draw, and Items(−1) would throw.
         If e.Index >= 0 Then
             e.DrawBackground()
-            Dim brush As Brush = New SolidBrush(e.ForeColor)
-            Dim sf As New StringFormat
-            sf.Alignment = StringAlignment.Near
-            sf.LineAlignment = StringAlignment.Center
-            e.Graphics.DrawString(ComboBox_ファイル語尾_曲数.Items(e.Index).ToString(), e.Font, brush, e.Bounds, StringFormat.GenericDefault)
+            Using brush As Brush = New SolidBrush(e.ForeColor), sf As New StringFormat
+                sf.Alignment = StringAlignment.Near
+                sf.LineAlignment = StringAlignment.Center
+                e.Graphics.DrawString(ComboBox_ファイル語尾_曲数.Items(e.Index).ToString(), e.Font, brush, e.Bounds, sf)
+            End Using
             e.DrawFocusRectangle()
         End If
     End Sub
