@@ -381,9 +381,9 @@ Partial Public Class Form1
         ' The main form stays minimized while the modal batch window is open, and is restored when
         ' ShowDialog returns.
         Me.WindowState = FormWindowState.Minimized
-        Dim rikki As New 一括作成
+        Dim 一括作成 As New 一括作成
         Me.Activate()
-        rikki.ShowDialog(Me)
+        一括作成.ShowDialog(Me)
         Me.WindowState = FormWindowState.Normal
     End Sub
 #End Region

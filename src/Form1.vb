@@ -108,7 +108,7 @@ Partial Public Class Form1
     End Sub
 
     'テキストボックスへのドラッグアンドドロップ処理
-    Private Sub TextBox_ファイル名_DragDrop(sender As Object, e As DragEventArgs) Handles Me.DragDrop
+    Private Sub Form1_DragDrop(sender As Object, e As DragEventArgs) Handles Me.DragDrop
 
         ' Only the first of the dropped files is used. Any exception, including a failed read in
         ' ファイル読込, is caught here and reported as ERR11.
@@ -128,7 +128,7 @@ Partial Public Class Form1
 
     'ドラッグされたデータの種類 をチェックし、
     'オブジェクトにドラッグされたデータを受け入れるかどうかを調べる
-    Private Sub TextBox_ファイル名_DragEnter(sender As Object, e As DragEventArgs) Handles Me.DragEnter
+    Private Sub Form1_DragEnter(sender As Object, e As DragEventArgs) Handles Me.DragEnter
 
         'ドラッグされているデータがファイルの場合はコピーしるし
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then

@@ -361,20 +361,18 @@ Partial Public Class Form1
                                 曲ADDR = Convert.ToInt32(inputADDR, 16)
                                 最大曲No = CByte(Convert.ToInt32(inputMAX, 16))  '"9f"→　159
 
-                                Dim ALL_INT As Integer
-                                Dim ALL曲数_INT As Integer
-                                Dim BGM曲数_INT As Integer
-                                ' ALL_INT holds the BGM count and BGM曲数_INT the remainder, the
-                                ' same split as in the single-row branch.
-                                ALL_INT = Convert.ToInt32(inputBGM, 16)
-                                ALL曲数_INT = Convert.ToInt32(inputALL100, 16)
-                                BGM曲数_INT = ALL曲数_INT - ALL_INT
-                                TextBox_BGM.Text = CStr(ALL_INT)
-                                TextBox_SE.Text = CStr(BGM曲数_INT)
-                                DB_ALL曲数_INT = ALL曲数_INT
-                                DB_BGM曲数_INT = ALL_INT
-                                DB_SE曲数_INT = BGM曲数_INT
-                                If ALL_INT = 0 Then
+                                Dim 複数BGM_INT As Integer
+                                Dim 複数全曲数_INT As Integer
+                                Dim 複数SE_INT As Integer
+                                複数BGM_INT = Convert.ToInt32(inputBGM, 16)
+                                複数全曲数_INT = Convert.ToInt32(inputALL100, 16)
+                                複数SE_INT = 複数全曲数_INT - 複数BGM_INT
+                                TextBox_BGM.Text = CStr(複数BGM_INT)
+                                TextBox_SE.Text = CStr(複数SE_INT)
+                                DB_ALL曲数_INT = 複数全曲数_INT
+                                DB_BGM曲数_INT = 複数BGM_INT
+                                DB_SE曲数_INT = 複数SE_INT
+                                If 複数BGM_INT = 0 Then
                                     RadioButton_ALL.Enabled = True
                                     RadioButton_BGM.Enabled = False
                                     If RadioButton_BGM.Checked = True Then

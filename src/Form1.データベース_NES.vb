@@ -44,14 +44,14 @@ Partial Public Class Form1
         Dim DB_NSF番号 As String
         Dim DB_COM As String
         Dim DB_PACH As String
-        Dim DB_SHA1 As String
+        Dim DB_CRC As String
 
 
         Do Until IsNothing(NSF_DB)
 
             NSF_DB_ARR = NSF_DB.Split(vbTab)
 
-            DB_SHA1 = NSF_DB_ARR(1)
+            DB_CRC = NSF_DB_ARR(1)
 
             DB_コピーライト = NSF_DB_ARR(4)
 
@@ -70,7 +70,7 @@ Partial Public Class Form1
 
             ' Field 1 must equal CRC exactly. The first matching row wins and the scan stops
             ' there.
-            If DB_SHA1 = CRC Then
+            If DB_CRC = CRC Then
                 ' An empty field 9 means this one row describes the ROM. Otherwise this row starts
                 ' a numbered run of rows whose comments and patches are collected in the loop
                 ' below.
@@ -474,7 +474,7 @@ Partial Public Class Form1
 
                         NSF_DB_ARR = NSF_DB.Split(vbTab)
 
-                        DB_SHA1 = NSF_DB_ARR(1)
+                        DB_CRC = NSF_DB_ARR(1)
 
                         DB_コピーライト = NSF_DB_ARR(4)
 

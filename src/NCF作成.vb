@@ -12,7 +12,7 @@ Public Class NCF作成
     Dim CSV_FILE() As Byte          'BINファイル格納用
     Dim NCF_FILE() As Byte          'NCF格納用
 
-    Private Sub TextBox_ファイル名_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
+    Private Sub NCF作成_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
         'BINファイル用
         'ドロップされたもの（ファイル）オブジェクトの配列を取得
         Try
@@ -25,7 +25,7 @@ Public Class NCF作成
         End Try
     End Sub
 
-    Private Sub TextBox_ファイル名_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter
+    Private Sub NCF作成_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter
         'BINファイル用
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then e.Effect = DragDropEffects.Copy
     End Sub

@@ -8,7 +8,7 @@ Public Class メドレーゴエモン
     Dim FullFileName As String      'ファイルパス格納用
     Dim ROM_FILE() As Byte          'NESファイル格納用
 
-    Private Sub TextBox_ファイル名_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
+    Private Sub メドレーゴエモン_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
         Try
             FullFileName = e.Data.GetData(DataFormats.FileDrop)(0)
             ファイル読込()
@@ -17,7 +17,7 @@ Public Class メドレーゴエモン
         End Try
     End Sub
 
-    Private Sub TextBox_ファイル名_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter
+    Private Sub メドレーゴエモン_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then e.Effect = DragDropEffects.Copy
     End Sub
 

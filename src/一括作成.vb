@@ -82,13 +82,13 @@ Public Class 一括作成
     ''' Item order matters: index 0 is read as the total-count format and any other index as BGM/SE,
     ''' both here and when building names.
     ''' </summary>
-    Private Sub 一括変換_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub 一括作成_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ComboBox_ファイル語尾_曲数.Items.Add("ALL数")
         ComboBox_ファイル語尾_曲数.Items.Add("BGM数/SE数")
         ComboBox_ファイル語尾_曲数.SelectedIndex = 0
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button_参照元.Click
+    Private Sub Button_参照元_Click(sender As Object, e As EventArgs) Handles Button_参照元.Click
         Dim FBD As New FolderBrowserDialog
         FBD.Description = "NES/FDSファイルがあるフォルダを指定してください。"
         FBD.RootFolder = Environment.SpecialFolder.Desktop
@@ -127,7 +127,7 @@ Public Class 一括作成
         End If
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button_参照先.Click
+    Private Sub Button_参照先_Click(sender As Object, e As EventArgs) Handles Button_参照先.Click
         Dim FBD As New FolderBrowserDialog
         FBD.Description = "作成ファイルを保存する空のフォルダを指定してください。"
         FBD.RootFolder = Environment.SpecialFolder.Desktop
@@ -175,7 +175,7 @@ Public Class 一括作成
         br1.Close()
         fs1.Close()
     End Sub
-    Private Sub Button_一括変換_Click(sender As Object, e As EventArgs) Handles Button_一括作成.Click
+    Private Sub Button_一括作成_Click(sender As Object, e As EventArgs) Handles Button_一括作成.Click
 
         If TextBox_フォルダ元.Text = "" Then
             MsgBox("「作成元フォルダ」を指定してください。", MsgBoxStyle.Exclamation, "作成元フォルダエラー1")

@@ -5,7 +5,7 @@
 
 Public Class 保存設定
 
-    Private Sub Form6_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub 保存設定_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Items must be added before SelectedIndex is set below. Index 0 (ALL数) maps to
         ' ファイル語尾_曲数2_M = True and index 1 to False.
