@@ -53,16 +53,14 @@ Partial Public Class Form1
         NSF_HEAD_DATA(12) = CByte(ST2_INT1(TextBox_PLAY.Text, 2, 2))
         NSF_HEAD_DATA(13) = CByte(ST2_INT1(TextBox_PLAY.Text, 0, 2))
         Dim buf0() As Byte
-        Dim main0 As String = TextBox_曲名.Text
         ' Code page 932 is Shift_JIS, the same encoding the byte-count labels use, so each label
         ' matches the bytes written here.
-        buf0 = System.Text.Encoding.GetEncoding(932).GetBytes(main0)
+        buf0 = System.Text.Encoding.GetEncoding(932).GetBytes(TextBox_曲名.Text)
         ' ReDim Preserve fixes the field at 31 bytes: longer text is cut at 31 bytes and shorter
         ' text is padded with zero bytes. For example, a 10-byte title leaves bytes 24 to 44 at
         ' zero.
         ReDim Preserve buf0(30)
-        Dim len As Integer = buf0.Length - 1
-        For st As Integer = 0 To len
+        For st As Integer = 0 To buf0.Length - 1
             ' The title fills bytes 14 to 44. Byte 45 is then overwritten with &H20, so the title
             ' write must stay before that line.
             NSF_HEAD_DATA(14 + st) = buf0(st)
@@ -70,21 +68,17 @@ Partial Public Class Form1
 
         NSF_HEAD_DATA(45) = &H20
         Dim buf1() As Byte
-        Dim main1 As String = TextBox_アーティスト.Text
-        buf1 = System.Text.Encoding.GetEncoding(932).GetBytes(main1)
+        buf1 = System.Text.Encoding.GetEncoding(932).GetBytes(TextBox_アーティスト.Text)
         ReDim Preserve buf1(30)
-        Dim len1 As Integer = buf1.Length - 1
-        For st As Integer = 0 To len1
+        For st As Integer = 0 To buf1.Length - 1
             NSF_HEAD_DATA(46 + st) = buf1(st)
         Next
 
         NSF_HEAD_DATA(77) = &H20
         Dim buf2() As Byte
-        Dim main2 As String = TextBox_コピーライト.Text
-        buf2 = System.Text.Encoding.GetEncoding(932).GetBytes(main2)
+        buf2 = System.Text.Encoding.GetEncoding(932).GetBytes(TextBox_コピーライト.Text)
         ReDim Preserve buf2(30)
-        Dim len2 As Integer = buf2.Length - 1
-        For st As Integer = 0 To len2
+        For st As Integer = 0 To buf2.Length - 1
             NSF_HEAD_DATA(78 + st) = buf2(st)
         Next
 
@@ -117,24 +111,21 @@ Partial Public Class Form1
         ' The label shows bytes, not characters: "ABC" gives [3] and each double-byte character
         ' adds 2.
         Dim mojino As Integer = EncSjisnoBOM.GetByteCount(TextBox_曲名.Text)
-        Dim mojiAE As Single = CType(mojino.ToString, Single)
-        Label_曲名文字数.Text = "[" & mojiAE & "]"
+        Label_曲名文字数.Text = "[" & mojino & "]"
     End Sub
 #End Region
 #Region "文字数カウント|TextBox_アーティスト_TextChanged"
     Private Sub TextBox_アーティスト_TextChanged(sender As Object, e As EventArgs) Handles TextBox_アーティスト.TextChanged
         Dim EncSjisnoBOM As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
         Dim mojino As Integer = EncSjisnoBOM.GetByteCount(TextBox_アーティスト.Text)
-        Dim mojiAE As Single = CType(mojino.ToString, Single)
-        Label_アーティスト文字数.Text = "[" & mojiAE & "]"
+        Label_アーティスト文字数.Text = "[" & mojino & "]"
     End Sub
 #End Region
 #Region "文字数カウント|TextBox_コピーライト_TextChanged"
     Private Sub TextBox_コピーライト_TextChanged(sender As Object, e As EventArgs) Handles TextBox_コピーライト.TextChanged
         Dim EncSjisnoBOM As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
         Dim mojino As Integer = EncSjisnoBOM.GetByteCount(TextBox_コピーライト.Text)
-        Dim mojiAE As Single = CType(mojino.ToString, Single)
-        Label_コピーライト文字数.Text = "[" & mojiAE & "]"
+        Label_コピーライト文字数.Text = "[" & mojino & "]"
     End Sub
 #End Region
 #Region "曲順を編集 Button_NSF編集_Click()"

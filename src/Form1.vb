@@ -76,9 +76,6 @@ Partial Public Class Form1
             End
         End If
 
-        '要しない
-        Dim desktopSize As Rectangle = Screen.PrimaryScreen.WorkingArea
-
         ' This size matches the one TAB sets for tab 0. Change both together.
         Me.Size = New Size(402, 314)
 
@@ -92,13 +89,9 @@ Partial Public Class Form1
         ' pixels high.
         If Me.TabControl1.SelectedIndex = 0 Then
 
-            Dim desktopSize As Rectangle = Screen.PrimaryScreen.WorkingArea
-
             Me.Size = New Size(402, 314)
 
         Else
-
-            Dim desktopSize As Rectangle = Screen.PrimaryScreen.WorkingArea
 
             Me.Size = New Size(402, 500)
 

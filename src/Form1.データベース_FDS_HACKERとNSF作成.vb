@@ -742,7 +742,7 @@ Partial Public Class Form1
             If My.Settings.保存ファイル名_M = False Then
                 If TextBox_曲名.Text = "" Then
 
-                    MsgBox("曲名を入力してください。", 48, "曲名エラー")
+                    MsgBox("曲名を入力してください。", MsgBoxStyle.Exclamation, "曲名エラー")
                     Exit Sub
 
 
@@ -769,7 +769,7 @@ Partial Public Class Form1
             Else
                 MsgBox("保存フォルダ：" & "「" & My.Settings.保存フォルダ名_M & "」" & vbCrLf & vbCrLf & _
                    "保存フォルダが存在しません。" & vbCrLf & _
-                   "「保存設定」で保存フォルダを再設定してください。", 48, "保存フォルダエラー")
+                   "「保存設定」で保存フォルダを再設定してください。", MsgBoxStyle.Exclamation, "保存フォルダエラー")
 
             End If
 

@@ -154,7 +154,7 @@ Partial Public Class Form1
             Dim FDS_ID_Byte(3) As Byte
             ' PRG_ROM has no header here, so offsets 16 to 19 count from the start of side 1.
             For i As Integer = 16 To 19
-                FDS_ID_Byte(i - 16) = PRG_ROM(0 + i)
+                FDS_ID_Byte(i - 16) = PRG_ROM(i)
             Next
             ' Code page 932 decodes the ID. Trailing spaces and NULs are then trimmed.
             FDS_ID = RTrim(System.Text.Encoding.GetEncoding(932).GetString(FDS_ID_Byte)).TrimEnd(Chr(0))
@@ -299,7 +299,7 @@ Partial Public Class Form1
 
             'PRG-ROM取得
             For i As Integer = 0 To PRG_ROM_RET - 1
-                PRG_ROM(i) = ROM_FILE(i + 0)
+                PRG_ROM(i) = ROM_FILE(i)
             Next
 
             CRC = CRC計算(ROM_FILE, 0, ROM_FILE.Length - 1)

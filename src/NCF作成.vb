@@ -45,7 +45,7 @@ Public Class NCF作成
         ' An empty file gives a zero-length array, and a file too long for CInt fails here.
         ReDim CSV_FILE(CInt(bf_f.Length - 1))   '再定義（バイナリファイルサイズ分）
         Dim binR = New System.IO.BinaryReader(bf_f)
-        binR.Read(CSV_FILE, CInt(0), CSV_FILE.Length)   '一気にBINファイル全体を読み込む
+        binR.Read(CSV_FILE, 0, CSV_FILE.Length)   '一気にBINファイル全体を読み込む
         binR.Close()
         bf_f.Close()
         ' The path is shown only after the read has finished.
@@ -60,7 +60,7 @@ Public Class NCF作成
         End If
         ' The output has exactly one byte for each input byte.
         ReDim NCF_FILE(CSV_FILE.Length - 1)       'NCFのサイズ設定
-        Dim LINE_COUNTER As Integer = CInt(CSV_FILE.Length)    '行数
+        Dim LINE_COUNTER As Integer = CSV_FILE.Length    '行数
 
         SaveFileDialog1.FileName = "pasofami"
         'はじめのファイル名を指定する
@@ -114,7 +114,7 @@ Public Class NCF作成
             Dim filename3 As String = SaveFileDialog1.FileName
             ' FileMode.Create overwrites an existing file at this path.
             Dim bf1_f3 As New System.IO.FileStream(filename3, System.IO.FileMode.Create, System.IO.FileAccess.Write)
-            bf1_f3.Write(NCF_FILE, CInt(0), CInt(NCF_FILE.Length))
+            bf1_f3.Write(NCF_FILE, 0, NCF_FILE.Length)
             bf1_f3.Close()
 
             MsgBox("出力先：" & SaveFileDialog1.FileName & vbNewLine & vbNewLine & "NCFファイルを作成しました。", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "完了")

@@ -546,11 +546,9 @@ Public Class 一括作成
                 重複ファイル_COUNT = System.IO.Directory.GetFiles(FOL_DIR先, "*", System.IO.SearchOption.TopDirectoryOnly).Length
                 If 重複ファイル_COUNT > 0 Then
                     Dim ALL_DIR_FNAME1() As String = System.IO.Directory.GetFiles(FOL_DIR先, "*", System.IO.SearchOption.AllDirectories)
-                    Dim F_NAME2 As String = ""
                     For FILE_COUNT1 As Integer = 0 To 重複ファイル_COUNT - 1
                         Dim F_NAME1 As String = System.IO.Path.GetFileNameWithoutExtension(ALL_DIR_FNAME1(FILE_COUNT1))
-                        F_NAME2 = CRET_F_NAME
-                        If String.Equals(F_NAME1, F_NAME2, StringComparison.OrdinalIgnoreCase) Then
+                        If String.Equals(F_NAME1, CRET_F_NAME, StringComparison.OrdinalIgnoreCase) Then
                             重複ファイル_一括 = True
                         End If
                     Next
@@ -614,8 +612,7 @@ Public Class 一括作成
         プログレスバー設定3()        'ProgressBar0
         ' Removes "作成中・・・". It is the last item because nothing else is logged inside the loop.
         Dim I As Integer = ListView_ログ.Items.Count() - 1
-        Dim LV1 As New ListViewItem
-        LV1 = ListView_ログ.Items(I)
+        Dim LV1 As ListViewItem = ListView_ログ.Items(I)
         ListView_ログ.Items.Remove(LV1)
 
         LIST_MSG(ListView_ログ, "作成OK       : NES " & 作成OK_NES_COUNT & " / FDS " & 作成OK_FDS_COUNT & " / BIOS " & 作成OK_BIOS_COUNT & " 合計" & 作成OK_NES_COUNT + 作成OK_FDS_COUNT + 作成OK_BIOS_COUNT)
@@ -681,7 +678,7 @@ Public Class 一括作成
 
         Dim stReader As New System.IO.StringReader(My.Resources.nsf_21_nes_v2)
         Dim stBuffer As String = stReader.ReadLine()
-        Const splitter As Char = Chr(&H9)   'タブ区切り
+        Const splitter As Char = ControlChars.Tab   'タブ区切り
 
         'COM_一括(0)のサイズ定義
         ReDim COM_一括(0)
@@ -1046,7 +1043,7 @@ Public Class 一括作成
 
         Dim stReader As New System.IO.StringReader(My.Resources.nsf_22_fds_v21)
         Dim stBuffer As String = stReader.ReadLine()
-        Const splitter As Char = Chr(&H9)   'タブ区切り
+        Const splitter As Char = ControlChars.Tab   'タブ区切り
 
         'COM_一括(0)のサイズ定義
         ReDim COM_一括(0)
@@ -1436,7 +1433,7 @@ Public Class 一括作成
 
         Dim stReader As New System.IO.StringReader(My.Resources.nsf_23_fds_hacker_v2)
         Dim stBuffer As String = stReader.ReadLine()
-        Const splitter As Char = Chr(&H9)   'タブ区切り
+        Const splitter As Char = ControlChars.Tab   'タブ区切り
 
         'COM_一括(0)のサイズ定義
         ReDim COM_一括(0)
@@ -1871,25 +1868,20 @@ Public Class 一括作成
         NSF_HEAD_DATA_一括(4) = &H1A
         NSF_HEAD_DATA_一括(5) = &H1
 
-        ' These counts were parsed as hexadecimal text: total "1A" and BGM "10" give 26 and 16,
-        ' leaving 10 SE.
-        Dim DB_ALL_Num As Integer = DB_ALL曲数_INT_一括
-        Dim DB_BGM_Num As Integer = DB_BGM曲数_INT_一括
-        Dim DB_SE_Num As Integer = DB_SE曲数_INT_一括
         Dim ALL曲数 As Integer
         Dim 開始曲No As Integer
         ' In BGM mode a title with no BGM keeps its full count, which the radio button text
         ' describes as SE only. The start number is the database value in both modes.
         If RadioButton_ALL.Checked Then
             'ALLの場合
-            ALL曲数 = DB_ALL_Num   'ALLの場合、全曲数を設定
+            ALL曲数 = DB_ALL曲数_INT_一括   'ALLの場合、全曲数を設定
             開始曲No = ST2_INT1(H_開始曲No_STR_一括, 0, 2)  'データベースの開始曲No
         ElseIf RadioButton_BGM.Checked Then
             'BGMの場合
-            If DB_BGM_Num = 0 Then
-                ALL曲数 = DB_ALL_Num   'BGMの曲数が0の場合は、ALL曲数を設定
+            If DB_BGM曲数_INT_一括 = 0 Then
+                ALL曲数 = DB_ALL曲数_INT_一括   'BGMの曲数が0の場合は、ALL曲数を設定
             Else
-                ALL曲数 = DB_BGM_Num   'BGMの曲数が0以外の場合は、BGM曲数を設定
+                ALL曲数 = DB_BGM曲数_INT_一括   'BGMの曲数が0以外の場合は、BGM曲数を設定
             End If
             開始曲No = ST2_INT1(H_開始曲No_STR_一括, 0, 2)  'データベースの開始曲No
         End If
@@ -1907,8 +1899,7 @@ Public Class 一括作成
         NSF_HEAD_DATA_一括(12) = ST2_INT1(H_PLAY_STR_一括, 2, 2)  '  PLAY ADDR ロー    2進数
         NSF_HEAD_DATA_一括(13) = ST2_INT1(H_PLAY_STR_一括, 0, 2)  '       ADDR ハイ    2進数
 
-        Dim TEMP_STR As String = H_TITLE_STR_一括
-        Dim str2bytes() As Byte = System.Text.Encoding.GetEncoding(932).GetBytes(TEMP_STR)
+        Dim str2bytes() As Byte = System.Text.Encoding.GetEncoding(932).GetBytes(H_TITLE_STR_一括)
         ' The encoded title is cut or zero-padded to exactly 31 bytes, so bytes 14–44 are fully
         ' rewritten for every file.
         ReDim Preserve str2bytes(31 - 1)
@@ -1924,8 +1915,7 @@ Public Class 一括作成
         NSF_HEAD_DATA_一括(14 + 31 + 3) = &H3E
         NSF_HEAD_DATA_一括(77) = &H20
 
-        Dim TEMP_STR2 As String = H_CR_STR_一括
-        Dim str2bytes2() As Byte = System.Text.Encoding.GetEncoding(932).GetBytes(TEMP_STR2)
+        Dim str2bytes2() As Byte = System.Text.Encoding.GetEncoding(932).GetBytes(H_CR_STR_一括)
         ReDim Preserve str2bytes2(31 - 1)
         For COUNT As Integer = 0 To str2bytes2.Length - 1
             NSF_HEAD_DATA_一括(78 + COUNT) = str2bytes2(COUNT)
@@ -2033,7 +2023,6 @@ Public Class 一括作成
             Next
 
             Clipboard.SetText(allLogs)
-            allLogs = ""
 
         End If
     End Sub
