@@ -1,16 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "宣言"
-    '曲名
-    'NSFヘッダ
-    '曲アドレス
-    '最大曲数
-    '総曲数
-    'NSFファイル
-    '再生曲順
-#End Region
-
 #Region "NSFヘッダ作成"
     ''' <summary>
     ''' Fills NSF_HEAD_DATA from the text boxes, so the array must hold at least 128 bytes. It also

@@ -7,14 +7,6 @@ Imports System.Management
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    'NES DB
-
-    'FDS DB
-
-    'NSF編集
-
-    '曲数
-
     Sub ファイル確認()
 
         ' Only exact ".NES" or ".nes" lands here. An iNES file whose bytes 6 and 7 are &H40 and
