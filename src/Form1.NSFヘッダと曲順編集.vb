@@ -321,7 +321,7 @@ Partial Public Class Form1
         End If
     End Sub
 #End Region
-    Private Sub TextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles RichTextBox_NSF_E.KeyPress
+    Private Sub RichTextBox_EDIT_KeyPress(sender As Object, e As KeyPressEventArgs) Handles RichTextBox_NSF_E.KeyPress
         '0～9、バックスペース、Enter以外の時は、イベントをキャンセルする
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) And
            e.KeyChar <> vbBack And e.KeyChar <> vbCr Then

@@ -223,9 +223,9 @@ Partial Public Class Form1
                                 End If
 
 
-                                Dim pre As Integer = コマンド_W.Length
-                                Dim pre2 As Integer = 0
-                                Dim copy_pre As Integer = 0
+                                Dim コマンド長 As Integer = コマンド_W.Length
+                                Dim 開始位置 As Integer = 0
+                                Dim COM番号 As Integer = 0
 
                                 ' Splits the command column before each C or X that has a
                                 ' half-width or full-width space on both sides. The space before
@@ -234,23 +234,23 @@ Partial Public Class Form1
                                 ' 2", then the last window at index 6 stores "X 3". A letter at
                                 ' index 0 has no space before it, so it is not a split point. The
                                 ' loop runs only for strings of three or more characters.
-                                For k As Integer = 0 To pre - 3
-                                    Dim aaa As String = コマンド_W.Substring(k, 3)
+                                For k As Integer = 0 To コマンド長 - 3
+                                    Dim 三文字 As String = コマンド_W.Substring(k, 3)
 
-                                    If aaa = " C " Or aaa = "　C　" Or aaa = "　C " Or aaa = " C　" Or aaa = " X " Or _
-                                        aaa = "　X　" Or aaa = "　X " Or aaa = " X　" Then
+                                    If 三文字 = " C " Or 三文字 = "　C　" Or 三文字 = "　C " Or 三文字 = " C　" Or 三文字 = " X " Or _
+                                        三文字 = "　X　" Or 三文字 = "　X " Or 三文字 = " X　" Then
 
-                                        ReDim Preserve COM(copy_pre)
-                                        COM(copy_pre) = Trim(コマンド_W.Substring(pre2, k - pre2 + 1))
-                                        copy_pre += 1
-                                        pre2 = k + 1
+                                        ReDim Preserve COM(COM番号)
+                                        COM(COM番号) = Trim(コマンド_W.Substring(開始位置, k - 開始位置 + 1))
+                                        COM番号 += 1
+                                        開始位置 = k + 1
 
                                     End If
                                     ' The last window always takes everything from the current
                                     ' start to the end of the string as the final command.
-                                    If pre - 3 = k Then
-                                        ReDim Preserve COM(copy_pre)
-                                        COM(copy_pre) = Trim(コマンド_W.Substring(pre2, k - pre2 + 3))
+                                    If コマンド長 - 3 = k Then
+                                        ReDim Preserve COM(COM番号)
+                                        COM(COM番号) = Trim(コマンド_W.Substring(開始位置, k - 開始位置 + 3))
 
                                     End If
                                 Next
@@ -417,31 +417,31 @@ Partial Public Class Form1
                                     ' throws InvalidCastException.
                                     If COM_NO = 追加コマンド_W Then
 
-                                        Dim pre As Integer = コマンド_W.Length
-                                        Dim pre2 As Integer = 0
+                                        Dim コマンド長 As Integer = コマンド_W.Length
+                                        Dim 開始位置 As Integer = 0
                                         If コマンド_W.Length <> 0 Then
 
 
-                                            For k As Integer = 0 To pre - 3
-                                                Dim aaa As String = コマンド_W.Substring(k, 3)
+                                            For k As Integer = 0 To コマンド長 - 3
+                                                Dim 三文字 As String = コマンド_W.Substring(k, 3)
 
-                                                If aaa = " C " Or aaa = "　C　" Or aaa = "　C " Or aaa = " C　" Or aaa = " X " Or _
-                                                    aaa = "　X　" Or aaa = "　X " Or aaa = " X　" Then
+                                                If 三文字 = " C " Or 三文字 = "　C　" Or 三文字 = "　C " Or 三文字 = " C　" Or 三文字 = " X " Or _
+                                                    三文字 = "　X　" Or 三文字 = "　X " Or 三文字 = " X　" Then
 
 
                                                     ' COM_NO2 keeps counting across lines, so the
                                                     ' commands from every line of the group are appended
                                                     ' into one array in file order.
                                                     ReDim Preserve COM(COM_NO2)
-                                                    COM(COM_NO2) = Trim(コマンド_W.Substring(pre2, k - pre2 + 1))
+                                                    COM(COM_NO2) = Trim(コマンド_W.Substring(開始位置, k - 開始位置 + 1))
                                                     COM_NO2 += 1
-                                                    pre2 = k + 1
+                                                    開始位置 = k + 1
 
                                                 End If
 
-                                                If pre - 3 = k Then
+                                                If コマンド長 - 3 = k Then
                                                     ReDim Preserve COM(COM_NO2)
-                                                    COM(COM_NO2) = Trim(コマンド_W.Substring(pre2, k - pre2 + 3))
+                                                    COM(COM_NO2) = Trim(コマンド_W.Substring(開始位置, k - 開始位置 + 3))
                                                     COM_NO2 += 1
 
                                                 End If
